@@ -4,9 +4,9 @@ Module md_variables
 
     ''' <summary>
     ''' Only the first character of the system directory, the drive letter, e.g. "C" from
-    ''' "C:\Windows\system32".
+    ''' "C:\Windows\system32", or "" where the system directory is empty, as under Mono.
     ''' </summary>
-    Public drive As String = System.Environment.SystemDirectory(0)
+    Public drive As String = Left(System.Environment.SystemDirectory, 1)
     Public appdata As String = System.Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData)
 
     ''' <summary>
