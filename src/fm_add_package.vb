@@ -74,7 +74,7 @@ Public Class fm_add_package
     ''' mods folder; the mod folder must be a direct child of mods.
     ''' </summary>
     Private Function f_isdirectchild(ByVal name As String) As Boolean
-        Dim basePath As String = IO.Path.GetFullPath(mods & "\").TrimEnd("\"c)
+        Dim basePath As String = IO.Path.GetFullPath(mods & "\").TrimEnd("\"c, "/"c)
         Dim target As String = IO.Path.GetFullPath(mods & "\" & name)
         Dim parent As String = IO.Path.GetDirectoryName(target)
         Return parent IsNot Nothing AndAlso String.Equals(parent.TrimEnd("\"c), basePath, StringComparison.OrdinalIgnoreCase)

@@ -41,6 +41,10 @@ Public Class fm_addsmart
             If fileCount = 0 Then
                 Dim files() As String
                 files = Directory.GetFiles(temp & "\input", "*.*", SearchOption.AllDirectories)
+                ' Mono gives "<temp>\input/sub/a.class"; the parsing below reads "\" after input.
+                For i As Integer = 0 To files.Length - 1
+                    files(i) = temp & "\input" & files(i).Substring((temp & "\input").Length).Replace("/", "\")
+                Next
                 Dim currentFile As String
                 Dim type As Integer
                 For Each currentFile In files

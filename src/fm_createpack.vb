@@ -13,32 +13,32 @@ Public Class fm_createpack
     ''' </summary>
     Private Sub bt_jar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bt_jar.Click
         mantype = 1
-        fm_createpack_items.Show()
+        fm_addmanual_items.Show()
     End Sub
 
     Private Sub bt_main_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bt_main.Click
         mantype = 2
-        fm_createpack_items.Show()
+        fm_addmanual_items.Show()
     End Sub
 
     Private Sub bt_bin_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bt_bin.Click
         mantype = 3
-        fm_createpack_items.Show()
+        fm_addmanual_items.Show()
     End Sub
 
     Private Sub bt_resources_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bt_resources.Click
         mantype = 4
-        fm_createpack_items.Show()
+        fm_addmanual_items.Show()
     End Sub
 
     Private Sub bt_texturepacks_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bt_texturepacks.Click
         mantype = 5
-        fm_createpack_items.Show()
+        fm_addmanual_items.Show()
     End Sub
 
     Private Sub bt_mods_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bt_mods.Click
         mantype = 6
-        fm_createpack_items.Show()
+        fm_addmanual_items.Show()
     End Sub
 
     Private Sub fm_addmanual_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
@@ -88,7 +88,7 @@ Public Class fm_createpack
             maindir = temp & "\main"
             bindir = temp & "\bin"
             resourcesdir = temp & "\resources"
-            texturepackdir = temp & "\texturepack"
+            texturepackdir = temp & "\texturepacks"
             modsdir = temp & "\mods"
             ' All six subfolders are created even when their list is empty, so the package always
             ' has the same layout.
@@ -211,5 +211,10 @@ Public Class fm_createpack
             End If
         End If
 
+    End Sub
+
+    Private Sub bt_cancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bt_cancel.Click
+        bt_install.Enabled = True
+        Me.Close()
     End Sub
 End Class

@@ -33,4 +33,8 @@ Public Class fm_editmod
         fm_main.Enabled = False
         l_modname.Text = selecteditem
     End Sub
+
+    Private Sub bt_cancel_Click(sender As System.Object, e As System.EventArgs) Handles bt_cancel.Click
+        Me.Close()
+    End Sub
 End Class

@@ -165,6 +165,9 @@ Module md_functions
                 fm_main.lv_mods.Items(tmp).Checked = False
             End If
         Next
+        ' The set is rewritten from the whole list, as the last ItemChecked of the loop does on
+        ' Windows; Mono raises ItemChecked only when Checked changes, not on Items.Add.
+        f_updatetextfileedit()
     End Sub
 
     ''' <summary>
@@ -290,8 +293,9 @@ Module md_functions
         myarray.AddRange(Directory.GetDirectories(minemain))
         For tmp1 = 0 To myarray.Count - 1
             ' Stats, saves and texture packs are kept; every other game subfolder is removed
-            ' before the base files are copied back.
-            If myarray(tmp1) = minestats Or myarray(tmp1) = minesaves Or myarray(tmp1) = texturepacks Then
+            ' before the base files are copied back. Full paths are compared, as Mono lists
+            ' "<minemain>/saves" where minesaves is "<minemain>\saves".
+            If Path.GetFullPath(myarray(tmp1)) = Path.GetFullPath(minestats) Or Path.GetFullPath(myarray(tmp1)) = Path.GetFullPath(minesaves) Or Path.GetFullPath(myarray(tmp1)) = Path.GetFullPath(texturepacks) Then
                 Continue For
             End If
             f_rd(myarray(tmp1))

@@ -32,23 +32,42 @@ Public MustInherit Class Harness
         closer.Start()
     End Sub
 
-    ''' <summary>A zip holding the given entries, each with its own name as content.</summary>
-    Protected Shared Sub MakeZip(ByVal zip As String, ByVal ParamArray entries() As String)
+    ''' <summary>A zip of the given entries, "name" or "name|content"; content is the name where none is given.</summary>
+    Protected Shared Function MakeZip(ByVal zip As String, ByVal ParamArray entries() As String) As String
         Directory.CreateDirectory(Path.GetDirectoryName(zip))
         Using archive As Compression.ZipArchive = Compression.ZipFile.Open(zip, Compression.ZipArchiveMode.Create)
             For Each entry As String In entries
-                Using writer As New StreamWriter(archive.CreateEntry(entry).Open())
-                    writer.Write(entry)
+                Using writer As New StreamWriter(archive.CreateEntry(entry.Split("|"c)(0)).Open())
+                    writer.Write(entry.Split("|"c).Last())
                 End Using
             Next
         End Using
-    End Sub
+        Return zip
+    End Function
 
-    Protected Shared Function ZipEntries(ByVal zip As String) As List(Of String)
+    ''' <summary>Each file entry of a zip with its content, "name|content".</summary>
+    Protected Shared Function ZipContents(ByVal zip As String) As List(Of String)
         Using archive As Compression.ZipArchive = Compression.ZipFile.OpenRead(zip)
-            Return archive.Entries.Select(Function(entry) entry.FullName).ToList()
+            Return archive.Entries.Where(Function(entry) Not entry.FullName.EndsWith("/")).Select(Function(entry) entry.FullName & "|" & New StreamReader(entry.Open()).ReadToEnd()).ToList()
         End Using
     End Function
+
+    ''' <summary>A set file holding the given name/status pairs.</summary>
+    Protected Shared Sub WriteSet(ByVal name As String, ByVal ParamArray pairs() As String)
+        File.WriteAllLines(sets & "\" & name & ".txt", {"this is a mod set file"}.Concat(pairs))
+    End Sub
+
+    Protected Shared Function ReadSet(ByVal name As String) As String()
+        Return File.ReadAllLines(sets & "\" & name & ".txt").Skip(1).ToArray()
+    End Function
+
+    ''' <summary>Mods stored under mods, each with jar\net\&lt;name&gt;.class.</summary>
+    Protected Shared Sub StoreMods(ByVal ParamArray names() As String)
+        For Each name As String In names
+            Directory.CreateDirectory(mods & "\" & name & "\jar\net")
+            File.WriteAllText(mods & "\" & name & "\jar\net\" & name & ".class", name)
+        Next
+    End Sub
 
     ''' <summary>Starts the program's main form as the program does, its first-run boxes answered.</summary>
     Protected Function StartMain() As fm_main
@@ -56,9 +75,24 @@ Public MustInherit Class Harness
         Return My.Forms.fm_main
     End Function
 
+    ''' <summary>Shows a set as a pick in the list does.</summary>
+    Protected Shared Sub ShowSet(ByVal main As fm_main, ByVal name As String)
+        f_updatesets()
+        main.lb_modset.SelectedItem = name
+    End Sub
+
     ''' <summary>Raises a control's Click, as a click of the user does.</summary>
     Protected Shared Sub Click(ByVal control As Control)
-        GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(control, {EventArgs.Empty})
+        Raise(control, "OnClick", EventArgs.Empty)
+    End Sub
+
+    ''' <summary>Drops files from the file manager onto a control.</summary>
+    Protected Shared Sub DropFiles(ByVal control As Control, ByVal ParamArray paths() As String)
+        Raise(control, "OnDragDrop", New DragEventArgs(New DataObject(DataFormats.FileDrop, paths), 0, 0, 0, DragDropEffects.All, DragDropEffects.All))
+    End Sub
+
+    Protected Shared Sub Raise(ByVal control As Control, ByVal handler As String, ByVal e As EventArgs)
+        GetType(Control).GetMethod(handler, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(control, {e})
     End Sub
 
     Private Sub closer_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles closer.Tick
