@@ -408,6 +408,22 @@ Public Class fm_main
         End If
     End Sub
 
+    Private Sub bt_editbackup_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bt_editbackup.Click
+        If lv_backups.SelectedItems.Count > 0 Then
+            md_variables.selecteditem = lv_backups.SelectedItems(0).Text
+            Dim newname As String = InputBox("存档名称:", "修改存档名称", md_variables.selecteditem)
+            ' Refused as fm_createbackup refuses a name: empty, already a backup, or invalid.
+            If newname.Length < 1 Or File.Exists(md_variables.backups & "\" & newname & ".zip") Or newname.IndexOfAny(Path.GetInvalidFileNameChars()) >= 0 Then
+                MsgBox("存档名称己存在或者存在无效字符")
+            Else
+                File.Move(md_variables.backups & "\" & md_variables.selecteditem & ".zip", md_variables.backups & "\" & newname & ".zip")
+                md_functions.f_updatebackups()
+            End If
+        Else
+            MsgBox("你必须先从清单里选择一个存档")
+        End If
+    End Sub
+
     Private Sub bt_createbackup_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bt_createbackup.Click
         My.Forms.fm_createbackup.Show()
     End Sub

@@ -12,6 +12,8 @@ Public MustInherit Class Harness
     Protected ReadOnly messages As New List(Of String)
     ''' <summary>Answers for the next message boxes; with none queued, the first button (OK or Yes).</summary>
     Protected ReadOnly answers As New Queue(Of DialogResult)
+    ''' <summary>Texts typed into the next input boxes, each then closed with OK.</summary>
+    Protected ReadOnly inputs As New Queue(Of String)
     Private WithEvents closer As New Timer With {.Interval = 30}
 
     Protected Sub New()
@@ -107,6 +109,9 @@ Public MustInherit Class Harness
                 Else
                     box.DialogResult = DialogResult.OK
                 End If
+            ElseIf box.GetType() Is GetType(Form) AndAlso box.Modal AndAlso inputs.Count > 0 Then
+                box.Controls.OfType(Of TextBox)().Single().Text = inputs.Dequeue()
+                box.DialogResult = DialogResult.OK
             End If
         Next
     End Sub
