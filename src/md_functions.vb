@@ -295,7 +295,8 @@ Module md_functions
             ' Stats, saves and texture packs are kept; every other game subfolder is removed
             ' before the base files are copied back. Full paths are compared, as Mono lists
             ' "<minemain>/saves" where minesaves is "<minemain>\saves".
-            If Path.GetFullPath(myarray(tmp1)) = Path.GetFullPath(minestats) Or Path.GetFullPath(myarray(tmp1)) = Path.GetFullPath(minesaves) Or Path.GetFullPath(myarray(tmp1)) = Path.GetFullPath(texturepacks) Then
+            Dim subfolder As String = Path.GetFullPath(myarray(tmp1))
+            If subfolder = Path.GetFullPath(minestats) Or subfolder = Path.GetFullPath(minesaves) Or subfolder = Path.GetFullPath(texturepacks) Then
                 Continue For
             End If
             f_rd(myarray(tmp1))

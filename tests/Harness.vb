@@ -88,6 +88,13 @@ Public MustInherit Class Harness
         Raise(control, "OnClick", EventArgs.Empty)
     End Sub
 
+    ''' <summary>Picks files for one location: its button, the files dropped onto the items window, Add.</summary>
+    Protected Shared Sub PickFiles(ByVal location As Button, ByVal ParamArray paths() As String)
+        Click(location)
+        DropFiles(My.Forms.fm_addmanual_items.lb_files, paths)
+        Click(My.Forms.fm_addmanual_items.bt_add)
+    End Sub
+
     ''' <summary>Drops files from the file manager onto a control.</summary>
     Protected Shared Sub DropFiles(ByVal control As Control, ByVal ParamArray paths() As String)
         Raise(control, "OnDragDrop", New DragEventArgs(New DataObject(DataFormats.FileDrop, paths), 0, 0, 0, DragDropEffects.All, DragDropEffects.All))

@@ -73,12 +73,8 @@ Public Class ModsTests
         Directory.CreateDirectory(desktop & "\sounds")
         File.WriteAllText(desktop & "\sounds\x.ogg", "ogg")
         My.Forms.fm_addmanual.Show()
-        Click(My.Forms.fm_addmanual.bt_jar)
-        DropFiles(My.Forms.fm_addmanual_items.lb_files, desktop & "\Hand.class")
-        Click(My.Forms.fm_addmanual_items.bt_add)
-        Click(My.Forms.fm_addmanual.bt_resources)
-        DropFiles(My.Forms.fm_addmanual_items.lb_files, desktop & "\sounds")
-        Click(My.Forms.fm_addmanual_items.bt_add)
+        PickFiles(My.Forms.fm_addmanual.bt_jar, desktop & "\Hand.class")
+        PickFiles(My.Forms.fm_addmanual.bt_resources, desktop & "\sounds")
         My.Forms.fm_addmanual.tb_name.Text = "Hand"
 
         Click(My.Forms.fm_addmanual.bt_install)
@@ -96,12 +92,8 @@ Public Class ModsTests
         File.WriteAllText(desktop & "\Hand.class", "hand")
         File.WriteAllText(desktop & "\tp.zip", "tp")
         My.Forms.fm_createpack.Show()
-        Click(My.Forms.fm_createpack.bt_jar)
-        DropFiles(My.Forms.fm_addmanual_items.lb_files, desktop & "\Hand.class")
-        Click(My.Forms.fm_addmanual_items.bt_add)
-        Click(My.Forms.fm_createpack.bt_texturepacks)
-        DropFiles(My.Forms.fm_addmanual_items.lb_files, desktop & "\tp.zip")
-        Click(My.Forms.fm_addmanual_items.bt_add)
+        PickFiles(My.Forms.fm_createpack.bt_jar, desktop & "\Hand.class")
+        PickFiles(My.Forms.fm_createpack.bt_texturepacks, desktop & "\tp.zip")
         My.Forms.fm_createpack.tb_name.Text = "Pack"
 
         Click(My.Forms.fm_createpack.bt_install)
@@ -118,9 +110,7 @@ Public Class ModsTests
         File.WriteAllText(desktop & "\Hand.class", "hand")
         Dim pack As fm_createpack = My.Forms.fm_createpack
         pack.Show()
-        Click(pack.bt_main)
-        DropFiles(My.Forms.fm_addmanual_items.lb_files, desktop & "\Hand.class")
-        Click(My.Forms.fm_addmanual_items.bt_add)
+        PickFiles(pack.bt_main, desktop & "\Hand.class")
         Click(pack.bt_install)
         Assert.Contains("你必须填写一个名字", messages)
 
