@@ -196,9 +196,8 @@ Public Class fm_main
 
     ''' <summary>
     ''' Moves the one selected mod (MultiSelect is off) to just after the drop target, in either
-    ''' direction. Example with items 0-4: dragging 1 onto 3 inserts a clone at 4, then removing the
-    ''' original leaves it at 3, after the old item 3. Dragging 3 onto 1 inserts at 2, and the
-    ''' original shifts to 4 before it is removed.
+    ''' direction. Example with items 0-4: dragging 1 onto 3 removes it and inserts it at 3, after
+    ''' the old item 3. Dragging 3 onto 1 removes it and inserts it at 2.
     ''' </summary>
     Private Sub lv_mods_DragDrop(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles lv_mods.DragDrop
         If lv_mods.SelectedItems.Count = 0 Then Exit Sub
@@ -217,16 +216,15 @@ Public Class fm_main
             Dim insertIndex As Integer = dragIndex
             ' Dropping an item on itself leaves without renumbering or saving.
             If insertitem.Index = insertIndex Then Exit Sub
+            ' The item itself is moved, as Mono's ListView keeps the item a drag started on.
+            ' Removing it first shifts a later target down by one.
             If insertitem.Index < insertIndex Then
-                insertIndex = insertIndex + 1
+                insertIndex = dragIndex
             Else
                 insertIndex = dragIndex + 1
             End If
-            ' A clone is inserted before the original is removed, so the indexes computed above
-            ' still point past the original's slot.
-            Dim insertitem2 As ListViewItem = insertitem.Clone
-            lv_mods.Items.Insert(insertIndex, insertitem2)
             lv_mods.Items.Remove(insertitem)
+            lv_mods.Items.Insert(insertIndex, insertitem)
         Next i
         ' SubItems.Clear also drops the item text, so the text is saved and put back. The order
         ' column is rebuilt as 1-based positions.
@@ -247,7 +245,7 @@ Public Class fm_main
         ' Only a drag carrying this ListView's own selected-item collection gets Move. Any other
         ' data, such as files from Explorer, keeps the default effect and cannot be dropped.
         For i As Integer = found To e.Data.GetFormats.Length - 1
-            If e.Data.GetFormats(i).Equals("System.Windows.Forms.ListView+SelectedListViewItemCollection") Then
+            If e.Data.GetFormats()(i).Equals("System.Windows.Forms.ListView+SelectedListViewItemCollection") Then
                 e.Effect = DragDropEffects.Move
             End If
         Next

@@ -188,12 +188,23 @@ Public Class ModsTests
         main.lv_mods.Items(1).Checked = False
         Assert.Equal({"A", "enabled", "B", "disabled", "C", "enabled"}, ReadSet("default"))
 
-        main.lv_mods.Items(0).Selected = True
-        Dim target As Point = main.lv_mods.PointToScreen(main.lv_mods.Items(2).Bounds.Location + New Size(5, 3))
-        Raise(main.lv_mods, "OnDragDrop", New DragEventArgs(New DataObject(main.lv_mods.SelectedItems), 0, target.X, target.Y, DragDropEffects.Move, DragDropEffects.Move))
-
+        DragOnto(main, 0, 2)
         Assert.Equal({"B", "disabled", "C", "enabled", "A", "enabled"}, ReadSet("default"))
         Assert.Equal("3", main.lv_mods.Items(2).SubItems(1).Text)
+
+        DragOnto(main, 2, 0)
+        Assert.Equal({"B", "disabled", "A", "enabled", "C", "enabled"}, ReadSet("default"))
+        Assert.Equal("2", main.lv_mods.Items(1).SubItems(1).Text)
+    End Sub
+
+    ''' <summary>Drags one mod onto another as the list's own drag does: its SelectedItems, DragEnter, then DragDrop.</summary>
+    Private Shared Sub DragOnto(ByVal main As fm_main, ByVal dragged As Integer, ByVal target As Integer)
+        main.lv_mods.Items(dragged).Selected = True
+        Dim point As Point = main.lv_mods.PointToScreen(main.lv_mods.Items(target).Bounds.Location + New Size(5, 3))
+        Dim drag As New DragEventArgs(New DataObject(main.lv_mods.SelectedItems), 0, point.X, point.Y, DragDropEffects.Move, DragDropEffects.None)
+        Raise(main.lv_mods, "OnDragEnter", drag)
+        Assert.Equal(DragDropEffects.Move, drag.Effect)
+        Raise(main.lv_mods, "OnDragDrop", drag)
     End Sub
 
     <Fact>
