@@ -171,8 +171,9 @@ Public Class fm_addmanual
         '//////////////////////////////////////////////////////////////////////////////[validar debaixo do mods]//////////////////////////////////////////////
         If Directory.Exists(mods & "\" & tb_name.Text) Or tb_name.TextLength < 1 Then
             ' This check runs after staging. On rejection the staged files stay in temp and the
-            ' dialog stays open.
+            ' dialog stays open, enabled again for another name.
             MsgBox("你试图安装的Mod己经存在，或者你没有填写Mod的名称")
+            Me.Enabled = True
         Else
             ' GetInvalidPathChars lists characters invalid anywhere in a path. A name containing
             ' "\" passes and resolves to a folder below mods.
@@ -204,12 +205,15 @@ Public Class fm_addmanual
                 f_cleantemp()
                 pb_man.Value = 100
                 MsgBox("Mod添加成功！")
+                ' Mono ignores Close on a disabled form.
+                Me.Enabled = True
                 Me.Close()
                 ' This runs after Close returns, so the button is usable if the same form is shown
                 ' again.
                 bt_install.Enabled = True
             Else
                 MsgBox("Mod名称有无效字符！")
+                Me.Enabled = True
             End If
         End If
     End Sub

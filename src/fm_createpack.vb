@@ -205,6 +205,8 @@ Public Class fm_createpack
                 pb_man.Value = 100
                 MsgBox("Package is created, it is located on your desktop.")
                 fm_main.Enabled = True
+                ' Mono ignores Close on a disabled form.
+                Me.Enabled = True
                 Me.Close()
             Else
                 Me.Enabled = True

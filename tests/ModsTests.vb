@@ -67,19 +67,25 @@ Public Class ModsTests
     End Sub
 
     <Fact>
-    Public Sub AddByHand()
-        StartMain()
+    Public Sub AddByHandAfterAnEmptyName()
+        Dim main As fm_main = StartMain()
         File.WriteAllText(desktop & "\Hand.class", "hand")
         Directory.CreateDirectory(desktop & "\sounds")
         File.WriteAllText(desktop & "\sounds\x.ogg", "ogg")
-        My.Forms.fm_addmanual.Show()
-        PickFiles(My.Forms.fm_addmanual.bt_jar, desktop & "\Hand.class")
-        PickFiles(My.Forms.fm_addmanual.bt_resources, desktop & "\sounds")
-        My.Forms.fm_addmanual.tb_name.Text = "Hand"
+        Dim add As fm_addmanual = My.Forms.fm_addmanual
+        add.Show()
+        PickFiles(add.bt_jar, desktop & "\Hand.class")
+        PickFiles(add.bt_resources, desktop & "\sounds")
+        Click(add.bt_install)
+        Assert.Contains("你试图安装的Mod己经存在，或者你没有填写Mod的名称", messages)
+        Assert.True(add.Enabled)
+        add.tb_name.Text = "Hand"
 
-        Click(My.Forms.fm_addmanual.bt_install)
+        Click(add.bt_install)
 
         Assert.Contains("Mod添加成功！", messages)
+        Assert.True(add.IsDisposed)
+        Assert.True(main.Enabled)
         Assert.Equal("hand", File.ReadAllText(mods & "\Hand\jar\Hand.class"))
         Assert.True(File.Exists(mods & "\Hand\resources\sounds\x.ogg"))
         Assert.Equal("Hand", File.ReadAllText(mods & "\Hand\modname.txt"))
@@ -88,20 +94,23 @@ Public Class ModsTests
 
     <Fact>
     Public Sub CreatePackage()
-        StartMain()
+        Dim main As fm_main = StartMain()
         File.WriteAllText(desktop & "\Hand.class", "hand")
         File.WriteAllText(desktop & "\tp.zip", "tp")
-        My.Forms.fm_createpack.Show()
-        PickFiles(My.Forms.fm_createpack.bt_jar, desktop & "\Hand.class")
-        PickFiles(My.Forms.fm_createpack.bt_texturepacks, desktop & "\tp.zip")
-        My.Forms.fm_createpack.tb_name.Text = "Pack"
+        Dim pack As fm_createpack = My.Forms.fm_createpack
+        pack.Show()
+        PickFiles(pack.bt_jar, desktop & "\Hand.class")
+        PickFiles(pack.bt_texturepacks, desktop & "\tp.zip")
+        pack.tb_name.Text = "Pack"
 
-        Click(My.Forms.fm_createpack.bt_install)
+        Click(pack.bt_install)
 
         Dim contents As List(Of String) = ZipContents(desktop & "\Pack.zip")
         Assert.Contains("modname.txt|Pack", contents)
         Assert.Contains("jar/Hand.class|hand", contents)
         Assert.Contains("texturepacks/tp.zip|tp", contents)
+        Assert.True(pack.IsDisposed)
+        Assert.True(main.Enabled)
     End Sub
 
     <Fact>
