@@ -35,6 +35,9 @@ Public Class fm_editset
                 IO.File.Move(sets & "\" & l_oldname.Text & ".txt", sets & "\" & tb_name.Text & ".txt")
 
                 f_updatesets()
+                ' The renamed set was the selected, current one: selecting it again under its new
+                ' name makes the current set follow, as deleting a set selects "default".
+                fm_main.lb_modset.SelectedItem = tb_name.Text
 
                 Me.Close()
             Else

@@ -234,6 +234,12 @@ Public Class ModsTests
         Click(My.Forms.fm_editset.bt_change)
         Assert.False(File.Exists(sets & "\second.txt"))
         Assert.Equal({"A", "enabled"}, ReadSet("third"))
+        Assert.Equal("third", File.ReadAllText(currentset))
+        Assert.Equal("third", main.l_cset.Text)
+        main.Dispose()
+        main = StartMain()
+        Assert.Equal("third", main.lb_modset.SelectedItem)
+        Assert.Equal("A", main.lv_mods.Items(0).Text)
 
         main.lb_modset.SelectedItem = "third"
         Click(main.bt_deleteset)
