@@ -16,6 +16,16 @@ Public Class fm_editmod
                 My.Computer.FileSystem.RenameDirectory(mods & "\" & selecteditem, tb_name.Text)
                 ' Keeps the list entry at selectedid in step with the renamed folder.
                 fm_main.lv_mods.Items(selectedid).Text = tb_name.Text
+                ' Every set file holds the same mods in the same order, so the name changes in
+                ' each, keeping its place and state, written like the others with no newline at
+                ' the end.
+                For Each setfile As String In IO.Directory.GetFiles(sets)
+                    Dim mylines() As String = IO.File.ReadAllLines(setfile)
+                    For tmp As Integer = 1 To mylines.Length - 1 Step 2
+                        If mylines(tmp) = selecteditem Then mylines(tmp) = tb_name.Text
+                    Next
+                    IO.File.WriteAllText(setfile, String.Join(Environment.NewLine, mylines))
+                Next
                 f_updatetextfileedit()
                 Close()
             Else

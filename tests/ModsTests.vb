@@ -135,6 +135,7 @@ Public Class ModsTests
         Dim main As fm_main = StartMain()
         StoreMods("Old", "Other")
         WriteSet("default", "Old", "enabled", "Other", "disabled")
+        WriteSet("second", "Old", "disabled", "Other", "enabled")
         ShowSet(main, "default")
         main.lv_mods.Items(0).Selected = True
         Click(main.bt_editmod)
@@ -145,6 +146,7 @@ Public Class ModsTests
         Assert.True(File.Exists(mods & "\New\jar\net\Old.class"))
         Assert.False(Directory.Exists(mods & "\Old"))
         Assert.Equal({"New", "enabled", "Other", "disabled"}, ReadSet("default"))
+        Assert.Equal(String.Join(Environment.NewLine, "this is a mod set file", "New", "disabled", "Other", "enabled"), File.ReadAllText(sets & "\second.txt"))
     End Sub
 
     <Fact>
