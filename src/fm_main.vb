@@ -489,8 +489,13 @@ Public Class fm_main
 
     Private Sub bt_readmodloaderlog_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bt_readmodloaderlog.Click
         If File.Exists(md_variables.minemain & "\ModLoader.txt") Then
-            ' Opens the log with whatever program Windows associates with .txt.
-            Process.Start(md_variables.minemain & "\ModLoader.txt")
+            ' Opens the log with whatever program Windows associates with .txt. Mono opens no
+            ' document itself, so on Unix the desktop's xdg-open is handed the log's full path.
+            If Environment.OSVersion.Platform = PlatformID.Unix Then
+                Process.Start("xdg-open", md_variables.quote & Path.GetFullPath(md_variables.minemain & "\ModLoader.txt") & md_variables.quote)
+            Else
+                Process.Start(md_variables.minemain & "\ModLoader.txt")
+            End If
         Else
             MsgBox("工具无法找到你的Modloader日志！ file")
         End If

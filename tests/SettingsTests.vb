@@ -63,6 +63,32 @@ Public Class SettingsTests
     End Sub
 
     <Fact>
+    Public Sub ModLoaderLogIsHandedToXdgOpen()
+        Dim main As fm_main = StartMain()
+        File.WriteAllText(game & "\ModLoader.txt", "log")
+        Dim bin As String = Path.GetFullPath(desktop & "\bin")
+        Dim recorded As String = Path.Combine(bin, "opened.txt")
+        Directory.CreateDirectory(bin)
+        File.WriteAllText(Path.Combine(bin, "xdg-open"), "#!/bin/sh" & vbLf & "printf '%s' ""$*"" > '" & recorded & ".part' && mv '" & recorded & ".part' '" & recorded & "'" & vbLf)
+        Process.Start("chmod", "+x " & Path.Combine(bin, "xdg-open")).WaitForExit()
+        Dim searched As String = Environment.GetEnvironmentVariable("PATH")
+        Environment.SetEnvironmentVariable("PATH", bin & ":" & searched)
+        Try
+            Click(main.bt_readmodloaderlog)
+        Finally
+            Environment.SetEnvironmentVariable("PATH", searched)
+        End Try
+
+        Dim waited As Integer = 0
+        While Not File.Exists(recorded) AndAlso waited < 100
+            Threading.Thread.Sleep(100)
+            waited += 1
+        End While
+        Assert.Equal(Path.GetFullPath(game & "\ModLoader.txt"), File.ReadAllText(recorded))
+        Assert.True(main.Enabled)
+    End Sub
+
+    <Fact>
     Public Sub ForumButtonsAndPageListSendTheBrowserToTheirAddresses()
         Dim main As fm_main = StartMain()
         Dim buttons As New Dictionary(Of Button, String) From {
