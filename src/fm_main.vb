@@ -217,10 +217,9 @@ Public Class fm_main
             ' Dropping an item on itself leaves without renumbering or saving.
             If insertitem.Index = insertIndex Then Exit Sub
             ' The item itself is moved, as Mono's ListView keeps the item a drag started on.
-            ' Removing it first shifts a later target down by one.
-            If insertitem.Index < insertIndex Then
-                insertIndex = dragIndex
-            Else
+            ' Removing it first shifts a later target down by one, so it goes in at the target's
+            ' index; before an earlier target it goes in one past it.
+            If insertitem.Index > insertIndex Then
                 insertIndex = dragIndex + 1
             End If
             lv_mods.Items.Remove(insertitem)
