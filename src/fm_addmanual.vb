@@ -175,9 +175,9 @@ Public Class fm_addmanual
             MsgBox("你试图安装的Mod己经存在，或者你没有填写Mod的名称")
             Me.Enabled = True
         Else
-            ' GetInvalidPathChars lists characters invalid anywhere in a path. A name containing
-            ' "\" passes and resolves to a folder below mods.
-            Dim InvalidChars() As Char = Path.GetInvalidPathChars
+            ' GetInvalidFileNameChars also lists the folder separators, so the name stays one
+            ' folder directly under mods.
+            Dim InvalidChars() As Char = Path.GetInvalidFileNameChars
             ' contador counts how many different invalid characters occur; any value above zero
             ' rejects the name.
             contador = 0

@@ -32,11 +32,11 @@ Public Class fm_addsmart
             MsgBox("The mod you are trying to install either already exists or you didnt fill in a name for the mod.")
         Else
 
-            ' This counts how many invalid path characters the name has. Zero means the name is
-            ' accepted.
+            ' This counts how many invalid file-name characters the name has. Zero means the
+            ' name is accepted.
             Dim fileCount As Integer = Nothing
-            For replaceCount As Integer = 0 To Path.GetInvalidPathChars().Length - 1
-                If tb_name.Text.Contains(Path.GetInvalidPathChars()(replaceCount)) Then fileCount += 1
+            For replaceCount As Integer = 0 To Path.GetInvalidFileNameChars().Length - 1
+                If tb_name.Text.Contains(Path.GetInvalidFileNameChars()(replaceCount)) Then fileCount += 1
             Next
             If fileCount = 0 Then
                 Dim files() As String

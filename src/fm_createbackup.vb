@@ -20,8 +20,8 @@ Public Class fm_createbackup
         If IO.File.Exists(backups & "\" & tb_name.Text & ".zip") = True Or tb_name.TextLength < 1 Then
             MsgBox("存档名称己存在或者存在无效字符")
         Else
-            For i = 0 To IO.Path.GetInvalidPathChars().Length - 1
-                If tb_name.Text.Contains(IO.Path.GetInvalidPathChars()(i)) Then
+            For i = 0 To IO.Path.GetInvalidFileNameChars().Length - 1
+                If tb_name.Text.Contains(IO.Path.GetInvalidFileNameChars()(i)) Then
                     invalidch += 1
                 End If
             Next

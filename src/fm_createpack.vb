@@ -189,8 +189,8 @@ Public Class fm_createpack
             MsgBox("你必须填写一个名字")
             Me.Enabled = True
         Else
-            For diricount = 0 To IO.Path.GetInvalidPathChars().Length - 1
-                If tb_name.Text.Contains(IO.Path.GetInvalidPathChars()(diricount)) Then
+            For diricount = 0 To IO.Path.GetInvalidFileNameChars().Length - 1
+                If tb_name.Text.Contains(IO.Path.GetInvalidFileNameChars()(diricount)) Then
                     invalidch += 1
                 End If
             Next

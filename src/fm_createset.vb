@@ -15,8 +15,8 @@ Public Class fm_createset
             MsgBox("存档名称己存在或者存在无效字符")
         Else
             Dim fail As Integer
-            For i As Integer = 0 To IO.Path.GetInvalidPathChars.Length - 1
-                If tb_name.Text.Contains(IO.Path.GetInvalidPathChars(i)) Then
+            For i As Integer = 0 To IO.Path.GetInvalidFileNameChars.Length - 1
+                If tb_name.Text.Contains(IO.Path.GetInvalidFileNameChars(i)) Then
                     fail += 1
                 End If
             Next

@@ -6,8 +6,8 @@ Public Class fm_editmod
             MsgBox("The mod you are trying to rename to either already exists or you didnt fill in a name for the mod.")
         Else
             Dim fail As Integer
-            For i As Integer = 0 To IO.Path.GetInvalidPathChars.Length - 1
-                If tb_name.Text.Contains(IO.Path.GetInvalidPathChars(i)) Then
+            For i As Integer = 0 To IO.Path.GetInvalidFileNameChars.Length - 1
+                If tb_name.Text.Contains(IO.Path.GetInvalidFileNameChars(i)) Then
                     fail += 1
                 End If
             Next

@@ -84,6 +84,9 @@ Public Class BackupTests
         Click(My.Forms.fm_createbackup.bt_create)
         My.Forms.fm_createbackup.tb_name.Text = ""
         Click(My.Forms.fm_createbackup.bt_create)
+        My.Forms.fm_createbackup.tb_name.Text = "a/b"
+        Click(My.Forms.fm_createbackup.bt_create)
+        Assert.Contains("the name has invalid charachers(mostly symbols), please rename it", messages)
         My.Forms.fm_createbackup.Close()
         main.lv_backups.Items(0).Selected = True
         inputs.Enqueue("first")

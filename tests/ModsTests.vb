@@ -42,6 +42,9 @@ Public Class ModsTests
         StartMain()
         smartmod = MakeZip(desktop & "\smart.zip", "mod/net/A.class", "sounds/b.ogg", "readme.txt")
         My.Forms.fm_addsmart.Show()
+        My.Forms.fm_addsmart.tb_name.Text = "a/b"
+        Click(My.Forms.fm_addsmart.bt_install)
+        Assert.Contains("the name has invalid charachers(mostly symbols), please rename it", messages)
         My.Forms.fm_addsmart.tb_name.Text = "Smart"
 
         Click(My.Forms.fm_addsmart.bt_install)
@@ -122,6 +125,10 @@ Public Class ModsTests
         PickFiles(pack.bt_main, desktop & "\Hand.class")
         Click(pack.bt_install)
         Assert.Contains("你必须填写一个名字", messages)
+        pack.tb_name.Text = "a/b"
+        Click(pack.bt_install)
+        Assert.False(pack.IsDisposed)
+        Assert.True(pack.Enabled)
 
         Click(pack.bt_cancel)
 
@@ -163,6 +170,9 @@ Public Class ModsTests
         Click(edit.bt_done)
         edit.tb_name.Text = "Other"
         Click(edit.bt_done)
+        edit.tb_name.Text = "a/b"
+        Click(edit.bt_done)
+        Assert.Contains("Please do not use invalid characters to name the mod", messages)
         Assert.Equal(2, messages.Where(Function(m) m.StartsWith("The mod you are trying to rename to")).Count())
 
         Click(edit.bt_cancel)
@@ -259,10 +269,13 @@ Public Class ModsTests
         Click(main.bt_createset)
         My.Forms.fm_createset.tb_name.Text = "default"
         Click(My.Forms.fm_createset.bt_create)
+        My.Forms.fm_createset.tb_name.Text = "a/b"
+        Click(My.Forms.fm_createset.bt_create)
 
         Assert.Contains("预设Mod套装无法更改名字", messages)
         Assert.Contains("预设Mod套装无法删除", messages)
         Assert.Contains("存档名称己存在或者存在无效字符", messages)
+        Assert.Contains("the name has invalid charachers(mostly symbols), please rename it", messages)
         Assert.True(File.Exists(sets & "\default.txt"))
     End Sub
 
