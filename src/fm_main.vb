@@ -112,10 +112,12 @@ Public Class fm_main
                     Else
                         MsgBox("You have selected an invalid copy of .minecraft, minecraft.jar is missing, the program will now exit automatically to prevent damage.")
                         Me.Close()
+                        Exit Sub
                     End If
                 Else
                     MsgBox("You must select a copy of .minecraft, the program will now exit automatically to prevent damage.")
                     Me.Close()
+                    Exit Sub
                 End If
 
             End If
@@ -533,7 +535,6 @@ Public Class fm_main
                     End If
                 Else
                     MsgBox("You must select a copy of .minecraft,  please retry.")
-                    Me.Close()
                 End If
             End If
 

@@ -3,7 +3,7 @@
 ''' <summary>
 ''' Base of every test class: a clean tool folder, a stand-in game folder in %appdata%\.minecraft
 ''' (bin\minecraft.jar, options.txt, saves, stats, texturepacks) and a timer that answers the
-''' message boxes the program shows, recording their texts.
+''' message boxes the program shows, recording their texts, and cancels its folder dialogs.
 ''' </summary>
 Public MustInherit Class Harness
     Implements IDisposable
@@ -119,6 +119,8 @@ Public MustInherit Class Harness
             ElseIf box.GetType() Is GetType(Form) AndAlso box.Modal AndAlso inputs.Count > 0 Then
                 box.Controls.OfType(Of TextBox)().Single().Text = inputs.Dequeue()
                 box.DialogResult = DialogResult.OK
+            ElseIf box.GetType().Name = "DialogForm" AndAlso box.Visible Then
+                box.DialogResult = DialogResult.Cancel
             End If
         Next
     End Sub
@@ -128,5 +130,7 @@ Public MustInherit Class Harness
         For Each open As Form In Application.OpenForms.Cast(Of Form).ToArray()
             open.Dispose()
         Next
+        ' A main form closed in its Load was never shown, so it is not among the open forms.
+        My.Forms.fm_main = Nothing
     End Sub
 End Class

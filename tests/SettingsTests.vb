@@ -51,6 +51,12 @@ Public Class SettingsTests
         Assert.False(Directory.Exists(core & "\saves"))
         Assert.False(Directory.Exists(core & "\stats"))
         Assert.False(Directory.Exists(core & "\texturepacks"))
+
+        answers.Enqueue(DialogResult.No)
+        Click(main.bt_changeminesource)
+        Assert.Equal("You must select a copy of .minecraft,  please retry.", messages.Last())
+        Assert.True(main.Visible)
+        Assert.Equal(game, minemain)
     End Sub
 
     <Fact>

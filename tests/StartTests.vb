@@ -23,4 +23,20 @@ Public Class StartTests
         Assert.Single(messages)
         Assert.StartsWith("MineMod Omni-Tool Reborn", main.RichTextBox1.Text)
     End Sub
+
+    <Fact>
+    Public Sub FirstStartWithoutAGameFolderClosesWhenThePickIsCancelled()
+        File.Delete(game & "\bin\minecraft.jar")
+        Dim thrown As New List(Of Exception)
+        Dim record As Threading.ThreadExceptionEventHandler = Sub(sender, e) thrown.Add(e.Exception)
+        AddHandler Application.ThreadException, record
+
+        Dim main As fm_main = StartMain()
+
+        RemoveHandler Application.ThreadException, record
+        Assert.Empty(thrown)
+        Assert.Equal("You must select a copy of .minecraft, the program will now exit automatically to prevent damage.", messages.Last())
+        Assert.False(main.Visible)
+        Assert.False(File.Exists(minelocate))
+    End Sub
 End Class
