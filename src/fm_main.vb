@@ -19,8 +19,7 @@ Public Class fm_main
                 l_changecount.Text = md_variables.nochanges
                 ' The form stays disabled while f_install runs, so nothing can be started twice.
                 Me.Enabled = False
-                md_functions.f_install()
-                MsgBox("修改完成！")
+                If md_functions.f_install() Then MsgBox("修改完成！")
                 pb_mod.Value = 0
                 Me.Enabled = True
             End If
@@ -380,8 +379,7 @@ Public Class fm_main
             bt_apply.Text = "应用修改(" & md_variables.nochanges & ")"
             l_changecount.Text = md_variables.nochanges
             Me.Enabled = False
-            md_functions.f_install()
-            MsgBox("修改完成！")
+            If md_functions.f_install() Then MsgBox("修改完成！")
             pb_mod.Value = 0
             Me.Enabled = True
         End If

@@ -2,7 +2,11 @@ Imports System.IO
 Imports System.Collections.Specialized
 
 Module md_functions
-    Public Sub f_xcopy(ByVal source As String, ByVal output As String)
+    ''' <summary>
+    ''' Returns False when a file or folder could not be copied.
+    ''' </summary>
+    Public Function f_xcopy(ByVal source As String, ByVal output As String) As Boolean
+        f_xcopy = True
         Try
             Dim mysource As New DirectoryInfo(source)
             Dim myitem As FileSystemInfo
@@ -11,18 +15,20 @@ Module md_functions
                 Directory.CreateDirectory(output)
             Else
             End If
-            ' Recurses into subfolders and overwrites existing files; an exception stops the copy
-            ' silently and leaves files already copied in place.
+            ' Recurses into subfolders and overwrites existing files; a file that can't be copied
+            ' is passed over and the rest are still copied.
             For Each myitem In mysource.GetFileSystemInfos
                 mydestination = Path.Combine(output, myitem.Name)
-                If TypeOf myitem Is FileInfo Then
-                    File.Copy(myitem.FullName, mydestination, True)
-                Else
-                    f_xcopy(myitem.FullName, mydestination)
-                End If
+                Try
+                    If TypeOf myitem Is FileInfo Then
+                        File.Copy(myitem.FullName, mydestination, True)
+                    ElseIf f_xcopy(myitem.FullName, mydestination) = False Then
+                        f_xcopy = False
+                    End If
+                Catch ex As Exception : f_xcopy = False : End Try
             Next
-        Catch ex As Exception : End Try
-    End Sub
+        Catch ex As Exception : f_xcopy = False : End Try
+    End Function
 
     Public Sub f_copy(ByVal source As String, ByVal output As String)
         Try
@@ -104,7 +110,10 @@ Module md_functions
         Catch ex As Exception : End Try
     End Sub
 
-    Public Sub f_zip(ByVal source As String, ByVal output As String)
+    ''' <summary>
+    ''' Returns True only when the archiver ran and exited with 0.
+    ''' </summary>
+    Public Function f_zip(ByVal source As String, ByVal output As String) As Boolean
         Try
             Dim myprocessinfo As ProcessStartInfo
             myprocessinfo = New ProcessStartInfo
@@ -113,26 +122,31 @@ Module md_functions
             ' the folder itself.
             myprocessinfo.Arguments = "u -tzip " & """" & output & """ " & """" & source & "\*.*"" -r -y"
             myprocessinfo.WindowStyle = ProcessWindowStyle.Hidden
-            Dim myprocess As Process
-            myprocess = Process.Start(myprocessinfo)
-            ' Waits for the archiver so callers can delete the source or use the output right
-            ' after.
-            myprocess.WaitForExit()
-        Catch ex As Exception : End Try
-    End Sub
+            Using myprocess As Process = Process.Start(myprocessinfo)
+                ' Waits for the archiver so callers can delete the source or use the output right
+                ' after.
+                myprocess.WaitForExit()
+                Return myprocess.ExitCode = 0
+            End Using
+        Catch ex As Exception : Return False : End Try
+    End Function
 
-    Public Sub f_unzip(ByVal source As String, ByVal output As String)
+    ''' <summary>
+    ''' Returns True only when the archiver ran and exited with 0.
+    ''' </summary>
+    Public Function f_unzip(ByVal source As String, ByVal output As String) As Boolean
         Try
             Dim myprocessinfo As ProcessStartInfo
             myprocessinfo = New ProcessStartInfo
             myprocessinfo.FileName = library & "\7z.exe"
             myprocessinfo.Arguments = "x " & """" & source & """ " & "-o" & """" & output & """ -r -y"
             myprocessinfo.WindowStyle = ProcessWindowStyle.Hidden
-            Dim myprocess As Process
-            myprocess = Process.Start(myprocessinfo)
-            myprocess.WaitForExit()
-        Catch ex As Exception : End Try
-    End Sub
+            Using myprocess As Process = Process.Start(myprocessinfo)
+                myprocess.WaitForExit()
+                Return myprocess.ExitCode = 0
+            End Using
+        Catch ex As Exception : Return False : End Try
+    End Function
 
     Public Function f_ccount(ByVal value As String, ByVal ch As Char) As Integer
         Dim cnt As Integer = 0
@@ -275,7 +289,10 @@ Module md_functions
         End If
     End Sub
 
-    Public Sub f_install()
+    ''' <summary>
+    ''' Returns False, after saying so, when a file could not be copied or the archiver failed.
+    ''' </summary>
+    Public Function f_install() As Boolean
         Dim tmp1 As Integer, incbar As Integer
         Dim inst_source As String, inst_output As String
         Dim modname As String
@@ -301,13 +318,16 @@ Module md_functions
             End If
             f_rd(myarray(tmp1))
         Next
-        f_xcopy(core, minemain)
+        Dim done As Boolean = f_xcopy(core, minemain)
         inst_source = minemain & "\bin\mmmm_jar"
         inst_output = minemain & "\bin\minecraft.jar"
         ' The archive is unpacked into a staging folder and then deleted, so f_zip builds a new
-        ' archive rather than updating the old one.
-        f_unzip(inst_output, inst_source)
-        f_del(inst_output)
+        ' archive rather than updating the old one. An archive that can't be unpacked is kept.
+        If f_unzip(inst_output, inst_source) Then
+            f_del(inst_output)
+        Else
+            done = False
+        End If
         ' META-INF is removed from the staging folder before mods are merged and the archive is
         ' repacked.
         If Directory.Exists(inst_source & "\META-INF") Then
@@ -334,22 +354,22 @@ Module md_functions
                 rsc = mods & "\" & modname & "\resources"
                 txp = mods & "\" & modname & "\texturepacks"
                 If Directory.Exists(jar) Then
-                    f_xcopy(jar, inst_source)
+                    done = f_xcopy(jar, inst_source) And done
                 End If
                 If Directory.Exists(bin) Then
-                    f_xcopy(bin, minebin)
+                    done = f_xcopy(bin, minebin) And done
                 End If
                 If Directory.Exists(main) Then
-                    f_xcopy(main, minemain)
+                    done = f_xcopy(main, minemain) And done
                 End If
                 If Directory.Exists(modfiles) Then
-                    f_xcopy(modfiles, minemods)
+                    done = f_xcopy(modfiles, minemods) And done
                 End If
                 If Directory.Exists(rsc) Then
-                    f_xcopy(rsc, mineresources)
+                    done = f_xcopy(rsc, mineresources) And done
                 End If
                 If Directory.Exists(txp) Then
-                    f_xcopy(txp, texturepacks)
+                    done = f_xcopy(txp, texturepacks) And done
                 End If
             End If
         Next
@@ -358,9 +378,16 @@ Module md_functions
         If File.Exists(temp & "\options.txt") Then
             f_copy(temp & "\options.txt", minemain)
         End If
-        f_zip(inst_source, inst_output)
-        ' The staging folder is removed only after the archiver has finished.
-        f_rd(inst_source)
+        ' The staging folder is removed only after the archiver has packed it.
+        If f_zip(inst_source, inst_output) Then
+            f_rd(inst_source)
+        Else
+            done = False
+        End If
         fm_main.pb_mod.Value = 100
-    End Sub
+        If done = False Then
+            MsgBox("修改失败！有文件未能复制或打包，请确保你的Minecraft己经关闭后再试。")
+        End If
+        Return done
+    End Function
 End Module

@@ -317,4 +317,25 @@ Public Class ModsTests
         Assert.True(File.Exists(game & "\texturepacks\pack.zip"))
         Assert.False(Directory.Exists(game & "\bin\mmmm_jar"))
     End Sub
+
+    <Fact>
+    Public Sub ApplyReportsAFileItCouldNotCopyAndAMissingArchiver()
+        Dim main As fm_main = StartMain()
+        StoreMods("A")
+        WriteSet("default", "A", "enabled")
+        ShowSet(main, "default")
+        File.WriteAllText(core & "\extra.txt", "extra")
+        Using locked As New FileStream(core & "\extra.txt", FileMode.Open, FileAccess.ReadWrite, FileShare.None)
+            Click(main.bt_apply)
+        End Using
+        Assert.Contains("net/A.class|A", ZipContents(game & "\bin\minecraft.jar"))
+
+        File.Delete(library & "\7z.exe")
+        Click(main.bt_apply)
+
+        Assert.Equal(2, messages.Where(Function(m) m.StartsWith("修改失败！")).Count())
+        Assert.DoesNotContain("修改完成！", messages)
+        Assert.Contains("net/Base.class|net/Base.class", ZipContents(game & "\bin\minecraft.jar"))
+        Assert.True(main.Enabled)
+    End Sub
 End Class
