@@ -155,10 +155,9 @@ Public Class fm_addmanual
                         f_xcopy(manmods.Item(i), modspath & "\" & currentfolder)
                     ElseIf My.Computer.FileSystem.FileExists(manmods.Item(i)) Then
                         Dim fileext As String
-                        fileext = Path.GetExtension(manmods.Item(i))
-                        ' Only these three extensions are unpacked, and into the jar staging
-                        ' folder rather than mods; the test is case-sensitive, so ".ZIP" is copied
-                        ' into mods as a plain file.
+                        fileext = LCase(Path.GetExtension(manmods.Item(i)))
+                        ' Only these three extensions, in any case, are unpacked, and into the jar
+                        ' staging folder rather than mods.
                         If fileext = ".zip" Or fileext = ".rar" Or fileext = ".7z" Then
                             f_unzip(manmods.Item(i), jarpath)
                         Else

@@ -52,23 +52,23 @@ Public Class fm_addsmart
                     ' files and folders, so files that have gone are skipped here.
                     If File.Exists(currentFile) Then
                         type = 6
-                        ' Extensions are compared case-sensitively. ".ZIP" stays type 6, is left
-                        ' in input and is not copied.
-                        If Path.GetExtension(currentFile) = ".zip" Then
+                        ' Extensions are compared in lower case, so ".ZIP" counts as ".zip". Any
+                        ' other extension stays type 6, is left in input and is not copied.
+                        If LCase(Path.GetExtension(currentFile)) = ".zip" Then
                             type = 0
-                        ElseIf Path.GetExtension(currentFile) = ".rar" Then
+                        ElseIf LCase(Path.GetExtension(currentFile)) = ".rar" Then
                             type = 0
-                        ElseIf Path.GetExtension(currentFile) = ".7z" Then
+                        ElseIf LCase(Path.GetExtension(currentFile)) = ".7z" Then
                             type = 0
-                        ElseIf Path.GetExtension(currentFile) = ".properties" Then
+                        ElseIf LCase(Path.GetExtension(currentFile)) = ".properties" Then
                             type = 1
-                        ElseIf Path.GetExtension(currentFile) = ".jar" Then
+                        ElseIf LCase(Path.GetExtension(currentFile)) = ".jar" Then
                             type = 2
-                        ElseIf Path.GetExtension(currentFile) = ".class" Then
+                        ElseIf LCase(Path.GetExtension(currentFile)) = ".class" Then
                             type = 3
-                        ElseIf Path.GetExtension(currentFile) = ".ogg" Then
+                        ElseIf LCase(Path.GetExtension(currentFile)) = ".ogg" Then
                             type = 4
-                        ElseIf Path.GetExtension(currentFile) = ".txt" Then
+                        ElseIf LCase(Path.GetExtension(currentFile)) = ".txt" Then
                             type = 5
                         End If
                         Select Case type

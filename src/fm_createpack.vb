@@ -165,7 +165,7 @@ Public Class fm_createpack
                     ElseIf My.Computer.FileSystem.FileExists(manmods.Item(diri)) = True Then
                         ' Only for mods is a .zip file extracted into the mods folder rather than
                         ' copied whole.
-                        ext = Path.GetExtension(manmods.Item(diri))
+                        ext = LCase(Path.GetExtension(manmods.Item(diri)))
                         If ext = ".zip" Then
                             f_unzip(manmods.Item(diri), modsdir)
                         Else
