@@ -8,11 +8,10 @@ Public Class fm_main
     Private Sub fm_main_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         If cb_applyonexit.Checked = True Then
             MsgBox("Auto-apply is set the program will now apply the mods.")
-            Dim answer As Integer
+            Dim answer As MsgBoxResult
             answer = MsgBox("Please make sure minecraft is closed before proceeding or the mod addition process may fail.", MsgBoxStyle.OkCancel, "Minecraft State Confirmation")
-            ' MsgBox returns 1 for OK. Cancel skips applying, and the form still closes because
-            ' e.Cancel is never set.
-            If answer = 1 Then
+            ' Cancel skips applying, and the form still closes because e.Cancel is never set.
+            If answer = MsgBoxResult.Ok Then
                 ' The pending-change count and its two displays are cleared before installing.
                 md_variables.nochanges = 0
                 bt_apply.Text = "应用修改(" & md_variables.nochanges & ")"
@@ -45,10 +44,10 @@ Public Class fm_main
             ' Seeds the "default" set, which delete and rename refuse to touch, and makes it the
             ' current set.
             File.WriteAllText(md_variables.sets & "\default.txt", "this is a mod set file")
-            File.WriteAllText((md_variables.currentset), "default")
+            File.WriteAllText(md_variables.currentset, "default")
             ' Stored as Boolean text, because it is read back with an implicit conversion when the
             ' form loads.
-            File.WriteAllText((md_variables.saveonexit), "False")
+            File.WriteAllText(md_variables.saveonexit, "False")
             File.WriteAllText(md_variables.version, "R1.0")
         End If
         If File.Exists(md_variables.currentset) Then
@@ -67,7 +66,7 @@ Public Class fm_main
         If File.Exists(md_variables.docs & "\howhowbackup.rtf") Then
         Else
             File.WriteAllBytes(md_variables.temp & "\documents.zip", My.Resources.helpfiles)
-            md_functions.f_unzip((md_variables.temp & "\documents.zip"), md_variables.docs)
+            md_functions.f_unzip(md_variables.temp & "\documents.zip", md_variables.docs)
         End If
 
         ' A stored location is used only while that folder still exists. Otherwise the mine* paths
@@ -94,8 +93,8 @@ Public Class fm_main
 
             ' A folder counts as a game folder only if it has bin\minecraft.jar.
             If File.Exists(md_variables.appdata & "\.minecraft\bin\minecraft.jar") Then
-                File.WriteAllText(md_variables.minelocate, (md_variables.appdata & "\.minecraft"))
-                md_functions.f_xcopy((md_variables.appdata & "\.minecraft"), md_variables.core)
+                File.WriteAllText(md_variables.minelocate, md_variables.appdata & "\.minecraft")
+                md_functions.f_xcopy(md_variables.appdata & "\.minecraft", md_variables.core)
             Else
                 MsgBox("工具不能侦测你的Minecraft文件夹，请确定Minecraft己经完整下载好！")
                 Dim minesource As New FolderBrowserDialog()
@@ -105,9 +104,9 @@ Public Class fm_main
                 minesource.SelectedPath = md_variables.desktop
 
                 If minesource.ShowDialog() = Windows.Forms.DialogResult.OK Then
-                    If File.Exists((minesource.SelectedPath & "\bin\minecraft.jar")) Then
-                        File.WriteAllText(md_variables.minelocate, (minesource.SelectedPath))
-                        md_functions.f_xcopy((minesource.SelectedPath), md_variables.core)
+                    If File.Exists(minesource.SelectedPath & "\bin\minecraft.jar") Then
+                        File.WriteAllText(md_variables.minelocate, minesource.SelectedPath)
+                        md_functions.f_xcopy(minesource.SelectedPath, md_variables.core)
                     Else
                         MsgBox("You have selected an invalid copy of .minecraft, minecraft.jar is missing, the program will now exit automatically to prevent damage.")
                         Me.Close()
@@ -134,15 +133,15 @@ Public Class fm_main
             ' The core copy is stripped of saves, stats and texture packs, so only game files are
             ' kept as the clean base.
             If Directory.Exists(md_variables.core & "\saves") Then
-                md_functions.f_rd((md_variables.core & "\saves"))
+                md_functions.f_rd(md_variables.core & "\saves")
             End If
 
             If Directory.Exists(md_variables.core & "\stats") Then
-                md_functions.f_rd((md_variables.core & "\stats"))
+                md_functions.f_rd(md_variables.core & "\stats")
             End If
 
             If Directory.Exists(md_variables.core & "\texturepacks") Then
-                md_functions.f_rd((md_variables.core & "\texturepacks"))
+                md_functions.f_rd(md_variables.core & "\texturepacks")
             End If
 
         End If
@@ -240,11 +239,9 @@ Public Class fm_main
     End Sub
 
     Private Sub lv_mods_DragEnter(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles lv_mods.DragEnter
-        Dim found As Integer
-        found = 0
         ' Only a drag carrying this ListView's own selected-item collection gets Move. Any other
         ' data, such as files from Explorer, keeps the default effect and cannot be dropped.
-        For i As Integer = found To e.Data.GetFormats.Length - 1
+        For i As Integer = 0 To e.Data.GetFormats.Length - 1
             If e.Data.GetFormats()(i).Equals("System.Windows.Forms.ListView+SelectedListViewItemCollection") Then
                 e.Effect = DragDropEffects.Move
             End If
@@ -275,11 +272,10 @@ Public Class fm_main
         If lv_mods.SelectedItems.Count > 0 Then
             md_variables.selecteditem = lv_mods.SelectedItems(0).Text
             md_variables.selectedid = lv_mods.SelectedItems(0).Index
-            Dim answer As Integer
-            answer = MsgBox("你确定要删除Mod套装︰ " & Chr(34) & md_variables.selecteditem & Chr(34) & "?", MsgBoxStyle.YesNo, "Mod Deletion Verification")
-            ' 6 is Yes.
-            If answer = 6 Then
-                Dim minefolder As String = (md_variables.mods & "\" & md_variables.selecteditem)
+            Dim answer As MsgBoxResult
+            answer = MsgBox("你确定要删除Mod套装︰ " & md_variables.quote & md_variables.selecteditem & md_variables.quote & "?", MsgBoxStyle.YesNo, "Mod Deletion Verification")
+            If answer = MsgBoxResult.Yes Then
+                Dim minefolder As String = md_variables.mods & "\" & md_variables.selecteditem
                 ' The list row goes by its stored index before the mod folder under mods is
                 ' removed.
                 lv_mods.Items(md_variables.selectedid).Remove()
@@ -293,7 +289,7 @@ Public Class fm_main
 
     Private Sub lb_modset_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lb_modset.SelectedIndexChanged
         ' The choice is persisted on every change so it survives a restart.
-        File.WriteAllText(md_variables.currentset, (lb_modset.SelectedItem.ToString()))
+        File.WriteAllText(md_variables.currentset, lb_modset.SelectedItem.ToString())
         l_cset.Text = lb_modset.SelectedItem.ToString()
         md_functions.f_updatemodlist()
     End Sub
@@ -306,9 +302,9 @@ Public Class fm_main
         If lb_modset.SelectedItems.Count > 0 Then
             md_variables.selecteditem = lb_modset.SelectedItem.ToString()
             md_variables.selectedid = lb_modset.SelectedIndex
-            Dim answer As Integer
-            answer = MsgBox("你确定要删除Mod套装︰ " & Chr(34) & md_variables.selecteditem & Chr(34) & "?", MsgBoxStyle.YesNo, "Set Deletion Verification")
-            If answer = 6 Then
+            Dim answer As MsgBoxResult
+            answer = MsgBox("你确定要删除Mod套装︰ " & md_variables.quote & md_variables.selecteditem & md_variables.quote & "?", MsgBoxStyle.YesNo, "Set Deletion Verification")
+            If answer = MsgBoxResult.Yes Then
                 ' The name check is an exact match on "default".
                 If md_variables.selecteditem = "default" Then
                     MsgBox("预设Mod套装无法删除")
@@ -316,7 +312,7 @@ Public Class fm_main
                     ' The selection moves to "default" before the file is deleted, so the
                     ' current-set file never names a deleted set.
                     lb_modset.SelectedItem = "default"
-                    Dim mineset As String = (md_variables.sets & "\" & md_variables.selecteditem & ".txt")
+                    Dim mineset As String = md_variables.sets & "\" & md_variables.selecteditem & ".txt"
                     md_functions.f_del(mineset)
                     md_functions.f_updatesets()
                 End If
@@ -344,16 +340,16 @@ Public Class fm_main
         ' The launcher is kept as a copy in root. Each branch copies only after this check finds
         ' no root copy, so File.Copy without overwrite never meets an existing file.
         If File.Exists(md_variables.root & "\minecraft.exe") Then
-            Shell((md_variables.root & "\minecraft.exe"), AppWinStyle.MinimizedFocus)
+            Shell(md_variables.root & "\minecraft.exe", AppWinStyle.MinimizedFocus)
         Else
             If File.Exists(md_variables.desktop & "\minecraft.exe") Then
-                File.Copy((md_variables.desktop & "\minecraft.exe"), (md_variables.root & "\minecraft.exe"))
+                File.Copy(md_variables.desktop & "\minecraft.exe", md_variables.root & "\minecraft.exe")
                 ' On the first run the desktop copy is started. Later runs start the root copy.
-                Shell((md_variables.desktop & "\minecraft.exe"), AppWinStyle.MinimizedFocus)
+                Shell(md_variables.desktop & "\minecraft.exe", AppWinStyle.MinimizedFocus)
             Else
                 If File.Exists(md_variables.desktop & "\Minecraft.exe") Then
-                    File.Copy(md_variables.desktop & "\Minecraft.exe", (md_variables.root & "\minecraft.exe"))
-                    Shell((md_variables.desktop & "\minecraft.exe"), AppWinStyle.MinimizedFocus)
+                    File.Copy(md_variables.desktop & "\Minecraft.exe", md_variables.root & "\minecraft.exe")
+                    Shell(md_variables.desktop & "\minecraft.exe", AppWinStyle.MinimizedFocus)
                 Else
                     MsgBox("Minecraft.exe自动侦测位置失败，请手动选择！")
                     Dim runminecraft As New OpenFileDialog()
@@ -362,8 +358,8 @@ Public Class fm_main
                     runminecraft.InitialDirectory = md_variables.desktop
                     runminecraft.Multiselect = False
                     If runminecraft.ShowDialog() = Windows.Forms.DialogResult.OK Then
-                        File.Copy(runminecraft.FileName, (md_variables.root & "\minecraft.exe"))
-                        Shell((md_variables.root & "\minecraft.exe"), AppWinStyle.MinimizedFocus)
+                        File.Copy(runminecraft.FileName, md_variables.root & "\minecraft.exe")
+                        Shell(md_variables.root & "\minecraft.exe", AppWinStyle.MinimizedFocus)
                     End If
                 End If
             End If
@@ -372,9 +368,9 @@ Public Class fm_main
     End Sub
 
     Private Sub bt_apply_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bt_apply.Click
-        Dim answer As Integer
+        Dim answer As MsgBoxResult
         answer = MsgBox("请确保你的Minecraft己经关闭，不然你所做的动作将会失败！", MsgBoxStyle.OkCancel, "Minecraft State Confirmation")
-        If answer = 1 Then
+        If answer = MsgBoxResult.Ok Then
             md_variables.nochanges = 0
             bt_apply.Text = "应用修改(" & md_variables.nochanges & ")"
             l_changecount.Text = md_variables.nochanges
@@ -389,12 +385,12 @@ Public Class fm_main
         If lv_backups.SelectedItems.Count > 0 Then
             md_variables.selecteditem = lv_backups.SelectedItems(0).Text
             md_variables.selectedid = lv_backups.SelectedItems(0).Index
-            Dim answer As Integer
-            answer = MsgBox("你确定要删除备份存档︰ " & Chr(34) & md_variables.selecteditem & Chr(34) & "?", MsgBoxStyle.YesNo, "Set Deletion Verification")
-            If answer = 6 Then
+            Dim answer As MsgBoxResult
+            answer = MsgBox("你确定要删除备份存档︰ " & md_variables.quote & md_variables.selecteditem & md_variables.quote & "?", MsgBoxStyle.YesNo, "Set Deletion Verification")
+            If answer = MsgBoxResult.Yes Then
                 ' The button stays disabled while the file is deleted and the list reloads.
                 bt_deletebackup.Enabled = False
-                Dim minebackup As String = (md_variables.backups & "\" & md_variables.selecteditem & ".zip")
+                Dim minebackup As String = md_variables.backups & "\" & md_variables.selecteditem & ".zip"
                 lv_backups.Items(md_variables.selectedid).Remove()
                 md_functions.f_del(minebackup)
                 md_functions.f_updatebackups()
@@ -459,17 +455,17 @@ Public Class fm_main
 
     ''' <summary>
     ''' Restore removes the whole game folder before extracting, so nothing outside the backup zip
-    ''' survives. The two prompts are the only guard: Yes (6), then OK (1).
+    ''' survives. The two prompts are the only guard: Yes, then OK.
     ''' </summary>
     Private Sub bt_restorefrombackup_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bt_restorefrombackup.Click
         If lv_backups.SelectedItems.Count > 0 Then
-            md_variables.selecteditem = lv_backups.SelectedItems(0).Text.ToString
-            Dim answer As Integer
+            md_variables.selecteditem = lv_backups.SelectedItems(0).Text
+            Dim answer As MsgBoxResult
             answer = MsgBox("你确定要还原到" & Chr(39) & md_variables.selecteditem & Chr(39) & "? 进行操作后无法还原！", MsgBoxStyle.YesNo, "Restoration Verification")
-            If answer = 6 Then
-                Dim secondanswer As Integer
+            If answer = MsgBoxResult.Yes Then
+                Dim secondanswer As MsgBoxResult
                 secondanswer = MsgBox("Please make sure minecraft is closed before proceeding.", MsgBoxStyle.OkCancel, "Minecraft State Confirmation")
-                If secondanswer = 1 Then
+                If secondanswer = MsgBoxResult.Ok Then
                     Me.Enabled = False
                     If Directory.Exists(md_variables.minemain) Then md_functions.f_rd(md_variables.minemain)
                     ' The backup file is the list text plus ".zip" in the backups folder.
@@ -501,19 +497,19 @@ Public Class fm_main
     End Sub
 
     ''' <summary>
-    ''' Does nothing at all unless appdata\.minecraft exists. Yes (6) takes that folder as the
-    ''' source. No (7) lets the user pick one.
+    ''' Does nothing at all unless appdata\.minecraft exists. Yes takes that folder as the source.
+    ''' No lets the user pick one.
     ''' </summary>
     Private Sub bt_changeminesource_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bt_changeminesource.Click
         If Directory.Exists(md_variables.appdata & "\.minecraft") Then
-            Dim answer As Integer
+            Dim answer As MsgBoxResult
             answer = MsgBox("MineMod Omni Tool found minecraft at the default appdata location, would you like to use it as your minecraft source?", MsgBoxStyle.YesNo, "Source Change Default Verification")
-            If answer = 6 Then
-                File.WriteAllText(md_variables.minelocate, (md_variables.appdata & "\.minecraft"))
+            If answer = MsgBoxResult.Yes Then
+                File.WriteAllText(md_variables.minelocate, md_variables.appdata & "\.minecraft")
                 ' core is emptied before copying, so no files from the old source remain.
                 md_functions.f_rd(md_variables.core)
-                md_functions.f_xcopy((md_variables.appdata & "\.minecraft"), md_variables.core)
-            ElseIf answer = 7 Then
+                md_functions.f_xcopy(md_variables.appdata & "\.minecraft", md_variables.core)
+            ElseIf answer = MsgBoxResult.No Then
                 MsgBox("Please make sure you select a clean version of minecraft with no mods")
                 Dim minesource As New FolderBrowserDialog()
                 minesource.Description = "Please select a clean version of minecaft."
@@ -522,10 +518,10 @@ Public Class fm_main
                 minesource.SelectedPath = md_variables.desktop
 
                 If minesource.ShowDialog() = Windows.Forms.DialogResult.OK Then
-                    If File.Exists((minesource.SelectedPath & "\bin\minecraft.jar")) Then
-                        File.WriteAllText(md_variables.minelocate, (minesource.SelectedPath))
+                    If File.Exists(minesource.SelectedPath & "\bin\minecraft.jar") Then
+                        File.WriteAllText(md_variables.minelocate, minesource.SelectedPath)
                         md_functions.f_rd(md_variables.core)
-                        md_functions.f_xcopy((minesource.SelectedPath), md_variables.core)
+                        md_functions.f_xcopy(minesource.SelectedPath, md_variables.core)
                     Else
                         ' An invalid pick leaves the previous location in place, and the paths
                         ' below are re-derived from it.
@@ -548,15 +544,15 @@ Public Class fm_main
             md_variables.texturepacks = md_variables.minemain & "\texturepacks"
 
             If Directory.Exists(md_variables.core & "\saves") Then
-                md_functions.f_rd((md_variables.core & "\saves"))
+                md_functions.f_rd(md_variables.core & "\saves")
             End If
 
             If Directory.Exists(md_variables.core & "\stats") Then
-                md_functions.f_rd((md_variables.core & "\stats"))
+                md_functions.f_rd(md_variables.core & "\stats")
             End If
 
             If Directory.Exists(md_variables.core & "\texturepacks") Then
-                md_functions.f_rd((md_variables.core & "\texturepacks"))
+                md_functions.f_rd(md_variables.core & "\texturepacks")
             End If
 
         End If
