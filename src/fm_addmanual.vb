@@ -38,7 +38,7 @@ Public Class fm_addmanual
         fm_main.Enabled = True
     End Sub
 
-    Private Sub fm_add_manual_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub fm_addmanual_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' The main window stays disabled while this dialog is open; FormClosing turns it back on.
         fm_main.Enabled = False
         '//////////////////////////////////////////////////////////////////////////[LIMPAR TEMP]//////////////////////////////////////////////////////////

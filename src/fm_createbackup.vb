@@ -6,11 +6,11 @@ Public Class fm_createbackup
     ''' Load disables fm_main and FormClosing re-enables it. Every way of closing passes here, so
     ''' the main window is never left locked.
     ''' </summary>
-    Private Sub fm_createset_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
+    Private Sub fm_createbackup_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
         fm_main.Enabled = True
     End Sub
 
-    Private Sub fm_createset_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub fm_createbackup_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         fm_main.Enabled = False
     End Sub
 

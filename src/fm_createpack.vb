@@ -41,7 +41,7 @@ Public Class fm_createpack
         fm_addmanual_items.Show()
     End Sub
 
-    Private Sub fm_addmanual_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
+    Private Sub fm_createpack_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
         fm_main.Enabled = True
     End Sub
 
@@ -49,7 +49,7 @@ Public Class fm_createpack
     ''' The lists live outside this form, so they and temp are emptied here. Otherwise choices from
     ''' an earlier package would carry over.
     ''' </summary>
-    Private Sub fm_add_manual_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub fm_createpack_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         fm_main.Enabled = False
         f_cleantemp()
         manjar.Clear()

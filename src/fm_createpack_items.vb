@@ -44,7 +44,7 @@ Public Class fm_createpack_items
         Close()
     End Sub
 
-    Private Sub fm_addmanual_items_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub fm_createpack_items_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' This runs on every close path, including the title-bar button, so fm_addmanual is always
         ' re-enabled.
         fm_addmanual.Enabled = True
