@@ -34,11 +34,11 @@ Public Class fm_addsmart
 
             ' This counts how many invalid file-name characters the name has. Zero means the
             ' name is accepted.
-            Dim fileCount As Integer = Nothing
-            For replaceCount As Integer = 0 To Path.GetInvalidFileNameChars().Length - 1
-                If tb_name.Text.Contains(Path.GetInvalidFileNameChars()(replaceCount)) Then fileCount += 1
+            Dim invalidch As Integer
+            For i As Integer = 0 To Path.GetInvalidFileNameChars().Length - 1
+                If tb_name.Text.Contains(Path.GetInvalidFileNameChars()(i)) Then invalidch += 1
             Next
-            If fileCount = 0 Then
+            If invalidch = 0 Then
                 Dim files() As String
                 files = Directory.GetFiles(temp & "\input", "*.*", SearchOption.AllDirectories)
                 ' Mono gives "<temp>\input/sub/a.class"; the parsing below reads "\" after input.
@@ -91,27 +91,27 @@ Public Class fm_addsmart
                                     ' This keeps only the first folder under input. For example,
                                     ' "input\pack\a\b.class" has 3 backslashes, so it is trimmed
                                     ' twice, to "input\pack".
-                                    Dim strtemp01 As String = currentFile.Substring(currentFile.LastIndexOf("input\"), currentFile.Length - currentFile.LastIndexOf("input\"))
-                                    Dim tempcount As Integer = f_ccount(strtemp01, "\"c)
-                                    For x As Integer = 1 To tempcount - 1
-                                        strtemp01 = strtemp01.Substring(0, strtemp01.LastIndexOf("\"))
+                                    Dim topfolder As String = currentFile.Substring(currentFile.LastIndexOf("input\"), currentFile.Length - currentFile.LastIndexOf("input\"))
+                                    Dim backslashes As Integer = f_ccount(topfolder, "\"c)
+                                    For x As Integer = 1 To backslashes - 1
+                                        topfolder = topfolder.Substring(0, topfolder.LastIndexOf("\"))
                                     Next
-                                    MsgBox(strtemp01)
-                                    Call f_xcopy(temp & "\" & strtemp01, temp & "\" & "output" & "\" & "jar")
-                                    Call f_rd(temp & "\" & strtemp01)
+                                    MsgBox(topfolder)
+                                    Call f_xcopy(temp & "\" & topfolder, temp & "\" & "output" & "\" & "jar")
+                                    Call f_rd(temp & "\" & topfolder)
                                 End If
                             Case 4
                                 If currentFile.Substring(0, currentFile.LastIndexOf("\")) = temp & "\" & "input" Then
                                     Call f_xcopy(temp & "\" & "input", temp & "\" & "output" & "\" & "resources")
                                     Call f_rd(temp & "\" & "input")
                                 Else
-                                    Dim strtemp01 As String = currentFile.Substring(currentFile.LastIndexOf("input\"), currentFile.Length - currentFile.LastIndexOf("input\"))
-                                    Dim tempcount As Integer = f_ccount(strtemp01, "\"c)
-                                    For x As Integer = 1 To tempcount - 1
-                                        strtemp01 = strtemp01.Substring(0, strtemp01.LastIndexOf("\"))
+                                    Dim topfolder As String = currentFile.Substring(currentFile.LastIndexOf("input\"), currentFile.Length - currentFile.LastIndexOf("input\"))
+                                    Dim backslashes As Integer = f_ccount(topfolder, "\"c)
+                                    For x As Integer = 1 To backslashes - 1
+                                        topfolder = topfolder.Substring(0, topfolder.LastIndexOf("\"))
                                     Next
-                                    Call f_xcopy(temp & "\" & strtemp01, temp & "\" & "output" & "\" & "resources")
-                                    Call f_rd(temp & "\" & strtemp01)
+                                    Call f_xcopy(temp & "\" & topfolder, temp & "\" & "output" & "\" & "resources")
+                                    Call f_rd(temp & "\" & topfolder)
                                 End If
 
                             Case 5
