@@ -13,7 +13,6 @@ Module md_functions
             Dim mydestination As String
             If Directory.Exists(output) = False Then
                 Directory.CreateDirectory(output)
-            Else
             End If
             ' Recurses into subfolders and overwrites existing files; a file that can't be copied
             ' is passed over and the rest are still copied.
@@ -35,7 +34,6 @@ Module md_functions
             If File.Exists(source) Then
                 If Directory.Exists(output) = False Then
                     Directory.CreateDirectory(output)
-                Else
                 End If
                 File.Copy(source, output & "\" & Path.GetFileName(source), True)
             End If
@@ -47,7 +45,6 @@ Module md_functions
             If File.Exists(source) Then
                 If Directory.Exists(output) = False Then
                     Directory.CreateDirectory(output)
-                Else
                 End If
                 ' File.Move fails when the target exists, so an existing target is overwritten by
                 ' copy and the source deleted.
@@ -217,7 +214,6 @@ Module md_functions
         Dim tmp As Integer
         Dim mystatus As String
         For tmp = 1 To modscount
-            mystatus = "disabled"
             If fm_main.lv_mods.Items(tmp - 1).Checked Then
                 mystatus = "enabled"
             Else

@@ -37,15 +37,15 @@ Module md_variables
     Public space As String = " "
     Public quote As String = Chr(34)
 
-    Public modnames As New System.Collections.Specialized.StringCollection
+    Public modnames As New StringCollection
 
-    Public manjar As New System.Collections.Specialized.StringCollection
-    Public manmain As New System.Collections.Specialized.StringCollection
-    Public manbin As New System.Collections.Specialized.StringCollection
-    Public manresources As New System.Collections.Specialized.StringCollection
-    Public mantexture As New System.Collections.Specialized.StringCollection
-    Public manmods As New System.Collections.Specialized.StringCollection
-    Public something As New System.Collections.Specialized.StringCollection
+    Public manjar As New StringCollection
+    Public manmain As New StringCollection
+    Public manbin As New StringCollection
+    Public manresources As New StringCollection
+    Public mantexture As New StringCollection
+    Public manmods As New StringCollection
+    Public something As New StringCollection
 
     Public minemain As String
     Public minebin As String
