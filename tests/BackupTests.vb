@@ -1,4 +1,4 @@
-''' <summary>Job 12: the Backups tab.</summary>
+''' <summary>The Backups tab.</summary>
 Public Class BackupTests
     Inherits Harness
 

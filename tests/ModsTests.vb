@@ -1,4 +1,4 @@
-''' <summary>Jobs 2 to 10: the Mods tab, its forms and Apply.</summary>
+''' <summary>The Mods tab, its forms and Apply.</summary>
 Public Class ModsTests
     Inherits Harness
 

@@ -1,4 +1,4 @@
-''' <summary>Jobs 10 (apply on exit), 11, 13, 14 and 15: running the game, settings, forums and help.</summary>
+''' <summary>Apply on exit, running the game, settings, forums and help.</summary>
 Public Class SettingsTests
     Inherits Harness
 
